@@ -21,7 +21,7 @@ Public Class Form2
 
 
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        BuildLabel.Text = "Ver: " & ver & "  Build:" & My.Resources.builddate
+        BuildLabel.Text = "Ver: " & ver & "  Build: " & My.Resources.builddate
         Text = "SATURN-FPKG " & ver & " - Convert your Sega Saturn games into PS4 fPKGs!"
         CreditsLabel.Text = "Coded by Norvaren" & vbCrLf & vbCrLf & "Thanks to:" & vbCrLf &
                "bravidex for the logo and support" & vbCrLf &
@@ -547,10 +547,10 @@ Public Class Form2
                 Using stream As New FileStream(IconTBox.Text, FileMode.Open, FileAccess.Read)
                     Dim SplashImage As Image = Image.FromStream(stream)
                     SplashImage = ConvertTo24bpp(ResizeImage(SplashImage, 512, 512))
-                    SplashImage.Save(tempSAT & "\sce_sys\icon0.png", ImageFormat.Png)
+                    SavePng(SplashImage, tempSAT & "\sce_sys\icon0.png")
                 End Using
             Else
-                My.Resources.icon0.Save(tempSAT & "\sce_sys\icon0.png", ImageFormat.Png)
+                SavePng(My.Resources.icon0, tempSAT & "\sce_sys\icon0.png")
             End If
 
             'Splash
@@ -561,10 +561,10 @@ Public Class Form2
                 Using stream As New FileStream(splashTBox.Text, FileMode.Open, FileAccess.Read)
                     Dim splashImage As Image = Image.FromStream(stream)
                     splashImage = ConvertTo24bpp(ResizeImage(splashImage, 1920, 1080))
-                    splashImage.Save(tempSAT & "\sce_sys\pic1.png", ImageFormat.Png)
+                    SavePng(splashImage, tempSAT & "\sce_sys\pic1.png")
                 End Using
             Else
-                My.Resources.pic1.Save(tempSAT & "\sce_sys\pic1.png", ImageFormat.Png)
+                SavePng(My.Resources.pic1, tempSAT & "\sce_sys\pic1.png")
             End If
 
 
