@@ -49,7 +49,7 @@ Module Program
         For entry As Integer = 0 To BitConverter.ToInt32(sfo, 16) - 1
             Dim index As Integer = 20 + entry * 16
             Dim keyStart As Integer = keyTable + BitConverter.ToUInt16(sfo, index)
-            Dim key As String = Encoding.UTF8.GetString(sfo, keyStart, Array.IndexOf(sfo, 0, keyStart) - keyStart)
+            Dim key As String = Encoding.UTF8.GetString(sfo, keyStart, Array.IndexOf(sfo, CByte(0), keyStart) - keyStart)
             If key = "CONTENT_ID" Then
                 Return Encoding.UTF8.GetString(sfo, dataTable + BitConverter.ToInt32(sfo, index + 12), BitConverter.ToInt32(sfo, index + 4)).TrimEnd(ChrW(0))
             End If
