@@ -21,6 +21,6 @@ Public Class FirstRun
     End Sub
 
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
-        Process.Start("https://ko-fi.com/EXAMPLE0000")
+        OpenWithShell("https://ko-fi.com/EXAMPLE0000")
     End Sub
 End Class

@@ -691,7 +691,7 @@ Public Class Form2
             ' This opens tempDir and blocks until OK, so the project and emulator files can be
             ' edited before pkg.exe reads them.
             If DebugPauseCheck.Checked = True Then
-                Process.Start(tempDir)
+                OpenWithShell(tempDir)
                 MessageBox.Show("Do your changes to the project and press the OK button to continue.")
             End If
 
@@ -889,7 +889,7 @@ Public Class Form2
     End Sub
 
     Private Sub KofiBtn_Click(sender As Object, e As EventArgs) Handles KofiBtn.Click
-        Process.Start("https://ko-fi.com/example")
+        OpenWithShell("https://ko-fi.com/example")
     End Sub
 
     Private Sub LangComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LangComboBox.SelectedIndexChanged

@@ -16,6 +16,11 @@ Friend Class ProgramDriver
     Public Welcome As String
     Public WelcomeDontShowAgain As Boolean
     Public ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "saturn-fpkg-test-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Property Opened As String
+        Get
+            Return Path.Combine(Work, "opened.txt")
+        End Get
+    End Property
     ReadOnly answered As New HashSet(Of Form)
     ReadOnly answerer As New Timer With {.Interval = 50}
     ReadOnly hostSevenZip As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "7za.exe")
@@ -33,6 +38,11 @@ Friend Class ProgramDriver
     Public Sub New(Optional dontShowWelcomeAgain As Boolean = False)
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Directory.CreateDirectory(Work)
+        ' Pages and folders that the program opens go to a stand-in xdg-open that notes them.
+        Dim desktop As String = Directory.CreateDirectory(Path.Combine(Work, "desktop")).FullName
+        IO.File.WriteAllText(Path.Combine(desktop, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & Opened & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(desktop, "xdg-open") & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", desktop & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         ' Under dotnet test the executable is the test host, so 7za.exe is laid beside it for the
         ' test, as the build lays it beside the program.
         If Not File.Exists(hostSevenZip) Then

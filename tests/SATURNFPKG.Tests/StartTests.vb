@@ -32,4 +32,16 @@ Public Class StartTests
             Assert.Null(program.Welcome)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub KofiPicturesOpenThePage()
+        ProgramDriver.ResetSettings(firstRun:=True)
+        Using program As New ProgramDriver()
+            program.Form.KofiBtn.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(program.Form.KofiBtn, {EventArgs.Empty})
+            Dim welcome = SATURN_FPKG.My.Forms.FirstRun
+            welcome.PictureBox2.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(welcome.PictureBox2, {EventArgs.Empty})
+            program.WaitUntil(Function() File.Exists(program.Opened) AndAlso File.ReadAllLines(program.Opened).Length = 2, 10)
+            Assert.Equal({"https://ko-fi.com/example", "https://ko-fi.com/EXAMPLE0000"}, File.ReadAllLines(program.Opened))
+        End Using
+    End Sub
 End Class

@@ -3,9 +3,9 @@ Imports System.Drawing.Imaging
 Imports System.IO
 
 ''' <summary>
-''' Form2's helpers for reading the disc image, making IDs and converting pictures.
+''' Form2's helpers for reading the disc image, making IDs, converting pictures and opening links.
 ''' </summary>
-Module DiscAndImageHelpers
+Module Helpers
     ReadOnly random As New Random()
 
     ''' <summary>
@@ -94,5 +94,17 @@ Module DiscAndImageHelpers
         Using stream As New FileStream(path, FileMode.Create)
             image.Save(stream, ImageFormat.Png)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Opens a page or a folder as the desktop does. Mono's Process.Start does not hand them to the
+    ''' desktop, so on Linux xdg-open is asked.
+    ''' </summary>
+    Sub OpenWithShell(target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & target & """")
+        Else
+            Process.Start(target)
+        End If
     End Sub
 End Module
