@@ -99,6 +99,13 @@ Friend Class ProgramDriver
         GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
     End Sub
 
+    ''' <summary>
+    ''' A click on a picture, which has no PerformClick.
+    ''' </summary>
+    Public Sub Click(picture As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picture, {EventArgs.Empty})
+    End Sub
+
     Public Sub Choose(dialog As FileDialog, file As String, button As Button)
         dialog.FileName = file
         button.PerformClick()

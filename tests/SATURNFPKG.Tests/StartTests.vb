@@ -37,9 +37,8 @@ Public Class StartTests
     Public Sub KofiPicturesOpenThePage()
         ProgramDriver.ResetSettings(firstRun:=True)
         Using program As New ProgramDriver()
-            program.Form.KofiBtn.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(program.Form.KofiBtn, {EventArgs.Empty})
-            Dim welcome = SATURN_FPKG.My.Forms.FirstRun
-            welcome.PictureBox2.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(welcome.PictureBox2, {EventArgs.Empty})
+            program.Click(program.Form.KofiBtn)
+            program.Click(SATURN_FPKG.My.Forms.FirstRun.PictureBox2)
             program.WaitUntil(Function() File.Exists(program.Opened) AndAlso File.ReadAllLines(program.Opened).Length = 2, 10)
             Assert.Equal({"https://ko-fi.com/example", "https://ko-fi.com/EXAMPLE0000"}, File.ReadAllLines(program.Opened))
         End Using
