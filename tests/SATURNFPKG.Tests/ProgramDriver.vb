@@ -16,12 +16,20 @@ Friend Class ProgramDriver
     Public Welcome As String
     Public WelcomeDontShowAgain As Boolean
     Public ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "saturn-fpkg-test-" & Guid.NewGuid().ToString("N"))
-    Public ReadOnly Property Opened As String
-        Get
-            Return Path.Combine(Work, "opened.txt")
-        End Get
-    End Property
+    ''' <summary>
+    ''' Pages and folders that the program opens go to a stand-in xdg-open, which notes them here.
+    ''' </summary>
+    Public Shared ReadOnly Opened As String = Path.Combine(Path.GetTempPath(), "saturn-fpkg-test-desktop", "opened.txt")
+
+    Shared Sub New()
+        Dim desktop As String = Directory.CreateDirectory(Path.GetDirectoryName(Opened)).FullName
+        IO.File.WriteAllText(Path.Combine(desktop, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & Opened & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(desktop, "xdg-open") & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", desktop & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
     ReadOnly answered As New HashSet(Of Form)
+    ReadOnly shown As New Dictionary(Of Form, Date)
     ReadOnly answerer As New Timer With {.Interval = 50}
     ReadOnly hostSevenZip As String = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "7za.exe")
     ReadOnly laidSevenZip As Boolean
@@ -38,11 +46,7 @@ Friend Class ProgramDriver
     Public Sub New(Optional dontShowWelcomeAgain As Boolean = False)
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Directory.CreateDirectory(Work)
-        ' Pages and folders that the program opens go to a stand-in xdg-open that notes them.
-        Dim desktop As String = Directory.CreateDirectory(Path.Combine(Work, "desktop")).FullName
-        IO.File.WriteAllText(Path.Combine(desktop, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & Opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(desktop, "xdg-open") & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", desktop & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        IO.File.Delete(Opened)
         ' Under dotnet test the executable is the test host, so 7za.exe is laid beside it for the
         ' test, as the build lays it beside the program.
         If Not File.Exists(hostSevenZip) Then
@@ -67,20 +71,26 @@ Friend Class ProgramDriver
 
     Private Sub Answer(sender As Object, e As EventArgs)
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
-            If TypeOf window Is SATURN_FPKG.Form2 OrElse Not window.Visible OrElse Not answered.Add(window) Then Continue For
+            If TypeOf window Is SATURN_FPKG.Form2 OrElse Not window.Visible Then Continue For
             Dim welcomeWindow = TryCast(window, SATURN_FPKG.FirstRun)
             If welcomeWindow IsNot Nothing Then
                 Welcome = welcomeWindow.Text & vbLf & welcomeWindow.WhatsNewLabel.Text
                 welcomeWindow.DontShowAgainCheck.Checked = WelcomeDontShowAgain
                 welcomeWindow.OKBtn.PerformClick()
             ElseIf window.GetType().Name = "MessageBoxForm" Then
+                ' Each message is a window of its own, which may still stand at the next tick.
+                If Not answered.Add(window) Then Continue For
                 Messages.Add(window.Text & "|" & CStr(window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window)))
                 AllControls(window).OfType(Of Button)().First().PerformClick()
             Else
+                ' A file dialog first lists the folder, with thumbnails made on a thread of their own
+                ' that Mono's dialog waits for on OK; so OK waits until the dialog has stood a while.
+                If Not shown.ContainsKey(window) Then shown(window) = Date.Now
+                If Date.Now < shown(window).AddSeconds(1) Then Continue For
+                shown.Remove(window)
                 AllControls(window).OfType(Of Button)().First(Function(button) button.Text = "Open" OrElse button.Text = "OK").PerformClick()
             End If
         Next
-        answered.RemoveWhere(Function(window) Not window.Visible)
     End Sub
 
     ''' <summary>
@@ -106,7 +116,15 @@ Friend Class ProgramDriver
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(picture, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Opens the button's tab, as a button on a hidden tab takes no click, and chooses the file.
+    ''' </summary>
     Public Sub Choose(dialog As FileDialog, file As String, button As Button)
+        Dim page As Control = button.Parent
+        Do Until page Is Nothing OrElse TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        If page IsNot Nothing Then Form.TabControl1.SelectedTab = DirectCast(page, TabPage)
         dialog.FileName = file
         button.PerformClick()
     End Sub

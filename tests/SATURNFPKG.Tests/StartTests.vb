@@ -39,8 +39,8 @@ Public Class StartTests
         Using program As New ProgramDriver()
             program.Click(program.Form.KofiBtn)
             program.Click(SATURN_FPKG.My.Forms.FirstRun.PictureBox2)
-            program.WaitUntil(Function() File.Exists(program.Opened) AndAlso File.ReadAllLines(program.Opened).Length = 2, 10)
-            Assert.Equal({"https://ko-fi.com/example", "https://ko-fi.com/EXAMPLE0000"}, File.ReadAllLines(program.Opened))
+            program.WaitUntil(Function() File.Exists(ProgramDriver.Opened) AndAlso File.ReadAllLines(ProgramDriver.Opened).Length = 2, 10)
+            Assert.Equal({"https://ko-fi.com/example", "https://ko-fi.com/EXAMPLE0000"}, File.ReadAllLines(ProgramDriver.Opened))
         End Using
     End Sub
 End Class
