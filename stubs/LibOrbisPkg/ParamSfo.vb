@@ -16,11 +16,8 @@ Namespace SFO
     Public Class ParamSfo
         Private ReadOnly entries As New SortedDictionary(Of String, Tuple(Of SfoEntryType, String, Integer))(StringComparer.Ordinal)
 
-        ''' <summary>
-        ''' Sets a value; an integer's text is parsed, and its maximum length is always 4.
-        ''' </summary>
         Public Sub SetValue(name As String, type As SfoEntryType, value As String, maxLength As Integer)
-            entries(name) = Tuple.Create(type, value, If(type = SfoEntryType.Integer, 4, maxLength))
+            entries(name) = Tuple.Create(type, value, maxLength)
         End Sub
 
         Public Function Serialize() As Byte()
