@@ -249,8 +249,8 @@ Public Class Form2
                     Dim binInCue2 As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
                     If binInCue2 <> "" Then
                         Dim binInCue3 As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binInCue2
-                        ' Only a lowercase .iso extension is rejected by this comparison.
-                        If Path.GetExtension(binInCue3) = ".iso" Then
+                        ' An .iso extension is rejected whatever its case.
+                        If Path.GetExtension(binInCue3.ToLower) = ".iso" Then
                             LocalizedMessageBox("isoDetectedError", "errorTitle", "Games MUST be in cue/bin format only! ISOs won't work.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
                         Else
@@ -454,9 +454,9 @@ Public Class Form2
                 File.WriteAllBytes(tempSAT & "\Texture.tex", My.Resources.Texture_nooptions)
             End If
             If File.Exists(Border1TBox.Text) Then
-                ' Only .tex and .TEX are copied as they are, and any other extension goes through
+                ' A .tex in any case is copied as it is, and any other extension goes through
                 ' SaveToTex. Borders 1 to 4 become WP_GF_001 to WP_GF_004.
-                If Path.GetExtension(Border1TBox.Text) = ".tex" Or Path.GetExtension(Border1TBox.Text) = ".TEX" Then
+                If Path.GetExtension(Border1TBox.Text.ToLower) = ".tex" Then
                     File.Copy(Border1TBox.Text, tempSAT & "\Wallpaper\WP_GF_001.tex", True)
                 Else
                     SaveToTex(Border1TBox.Text, tempSAT & "\Wallpaper\WP_GF_001.tex", tempDir & "\temp_border.png")
@@ -465,7 +465,7 @@ Public Class Form2
 
 
             If File.Exists(Border2TBox.Text) Then
-                If Path.GetExtension(Border2TBox.Text) = ".tex" Or Path.GetExtension(Border2TBox.Text) = ".TEX" Then
+                If Path.GetExtension(Border2TBox.Text.ToLower) = ".tex" Then
                     File.Copy(Border2TBox.Text, tempSAT & "\Wallpaper\WP_GF_002.tex", True)
                 Else
                     SaveToTex(Border2TBox.Text, tempSAT & "\Wallpaper\WP_GF_002.tex", tempDir & "\temp_border.png")
@@ -474,7 +474,7 @@ Public Class Form2
 
 
             If File.Exists(Border3TBox.Text) Then
-                If Path.GetExtension(Border3TBox.Text) = ".tex" Or Path.GetExtension(Border3TBox.Text) = ".TEX" Then
+                If Path.GetExtension(Border3TBox.Text.ToLower) = ".tex" Then
                     File.Copy(Border3TBox.Text, tempSAT & "\Wallpaper\WP_GF_003.tex", True)
                 Else
                     SaveToTex(Border3TBox.Text, tempSAT & "\Wallpaper\WP_GF_003.tex", tempDir & "\temp_border.png")
@@ -482,7 +482,7 @@ Public Class Form2
             End If
 
             If File.Exists(Border4TBox.Text) Then
-                If Path.GetExtension(Border4TBox.Text) = ".tex" Or Path.GetExtension(Border4TBox.Text) = ".TEX" Then
+                If Path.GetExtension(Border4TBox.Text.ToLower) = ".tex" Then
                     File.Copy(Border4TBox.Text, tempSAT & "\Wallpaper\WP_GF_004.tex", True)
                 Else
                     SaveToTex(Border4TBox.Text, tempSAT & "\Wallpaper\WP_GF_004.tex", tempDir & "\temp_border.png")
@@ -583,12 +583,13 @@ Public Class Form2
                         Case 1
                             ' Each edit replaces one literal key="value" pair from the default
                             ' INI. If that exact text is absent, the file is rewritten unchanged.
-                            ' Index 1 writes back the same "1" and index 4 maps to "c".
+                            ' Index 1 writes back the same "1", index 3 maps to "4" and index 4 to "c",
+                            ' the codes SelDiscBtn_Click gives the U and E regions.
                             File.WriteAllText(tempSAT & "\GuardianForce_PS4.ini", File.ReadAllText(tempSAT & "\GuardianForce_PS4.ini").Replace("Areacode=""" & "1" & """", "Areacode=""" & "1" & """"))
                         Case 2
                             File.WriteAllText(tempSAT & "\GuardianForce_PS4.ini", File.ReadAllText(tempSAT & "\GuardianForce_PS4.ini").Replace("Areacode=""" & "1" & """", "Areacode=""" & "2" & """"))
                         Case 3
-                            File.WriteAllText(tempSAT & "\GuardianForce_PS4.ini", File.ReadAllText(tempSAT & "\GuardianForce_PS4.ini").Replace("Areacode=""" & "1" & """", "Areacode=""" & "3" & """"))
+                            File.WriteAllText(tempSAT & "\GuardianForce_PS4.ini", File.ReadAllText(tempSAT & "\GuardianForce_PS4.ini").Replace("Areacode=""" & "1" & """", "Areacode=""" & "4" & """"))
                         Case 4
                             File.WriteAllText(tempSAT & "\GuardianForce_PS4.ini", File.ReadAllText(tempSAT & "\GuardianForce_PS4.ini").Replace("Areacode=""" & "1" & """", "Areacode=""" & "c" & """"))
                     End Select
@@ -672,18 +673,18 @@ Public Class Form2
             ' The cue is always packaged as GuardianForce.cue whatever its source name. Each bin
             ' keeps its own file name, so the FILE lines inside the cue still resolve inside the
             ' package.
-            Dim tempLine As String = vbCrLf & "    <file targ_path=""GuardianForce.cue"" orig_path=""" & DiscTBox.Text & """ pfs_compression=""" & pfs_compression & """/>"
+            Dim tempLine As String = vbCrLf & "    <file targ_path=""GuardianForce.cue"" orig_path=""" & Security.SecurityElement.Escape(DiscTBox.Text) & """ pfs_compression=""" & pfs_compression & """/>"
             File.WriteAllText(tempDir & "\saturn.gp4", File.ReadAllText(tempDir & "\saturn.gp4").Replace("</files>", tempLine & vbCrLf & "</files>"))
             For Each line In File.ReadLines(DiscTBox.Text)
                 Dim binInCue As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
 
                 If binInCue <> "" Then
 
-                    ' Bin paths are resolved beside the last cue chosen in OpenCueDialog, the same
-                    ' rule SelDiscBtn_Click used when validating them.
-                    Dim binInCue2 As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binInCue
+                    ' Bin paths are resolved beside the chosen cue, the same rule SelDiscBtn_Click
+                    ' used when validating them.
+                    Dim binInCue2 As String = Path.GetDirectoryName(DiscTBox.Text) & "\" & binInCue
 
-                    Dim tempLine2 As String = vbCrLf & "    <file targ_path=""" & binInCue & """ orig_path=""" & binInCue2 & """ pfs_compression=""" & pfs_compression & """/>"
+                    Dim tempLine2 As String = vbCrLf & "    <file targ_path=""" & Security.SecurityElement.Escape(binInCue) & """ orig_path=""" & Security.SecurityElement.Escape(binInCue2) & """ pfs_compression=""" & pfs_compression & """/>"
                     File.WriteAllText(tempDir & "\saturn.gp4", File.ReadAllText(tempDir & "\saturn.gp4").Replace("</files>", tempLine2 & "</files>"))
                 End If
             Next
@@ -712,12 +713,13 @@ Public Class Form2
                 Sub()
                     usemyPkgEngine.Start()
 
-                    usemyPkgEngine.WaitForExit()
                     Dim output As String
 
+                    ' The output is read before waiting, so a tool that fills the pipe can't block.
                     Using procReader As StreamReader = usemyPkgEngine.StandardOutput
                         output = procReader.ReadToEnd
                     End Using
+                    usemyPkgEngine.WaitForExit()
                     ' Success is recognised only by this text in the standard output of pkg.exe.
                     ' The prefix covers both "warning" and "warnings". Any other output, including
                     ' none, is shown as an error.
@@ -821,7 +823,7 @@ Public Class Form2
                     Dim binInCue2 As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
                     If binInCue2 <> "" Then
                         Dim binInCue3 As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binInCue2
-                        If Path.GetExtension(binInCue3) = ".iso" Then
+                        If Path.GetExtension(binInCue3.ToLower) = ".iso" Then
                             MessageBox.Show("Games MUST be in cue/bin format only! ISOs won't work.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
                         Else

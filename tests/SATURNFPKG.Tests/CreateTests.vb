@@ -37,17 +37,22 @@ Public Class CreateTests
     <Fact>
     Public Sub CreateWritesThePackageWithSfoPicturesChosenIniAndDisc()
         Using program As New ProgramDriver()
-            Dim cue As String = program.MakeDisc("Test Game (USA) (Disc 1).bin")
+            Dim cue As String = program.MakeDisc("Test & Game (USA) (Disc 1).bin")
             program.Choose(program.Form.OpenCueDialog, cue, program.Form.SelDiscBtn)
+            ' A refused pick from another folder leaves the chosen disc, and its bin, in place.
+            Dim other As String = Directory.CreateDirectory(Path.Combine(program.Work, "other")).FullName
+            File.WriteAllText(Path.Combine(other, "game.iso"), "")
+            File.WriteAllText(Path.Combine(other, "game.cue"), "FILE ""game.iso"" BINARY" & vbCrLf)
+            program.Choose(program.Form.OpenCueDialog, Path.Combine(other, "game.cue"), program.Form.SelDiscBtn)
             program.Choose(program.Form.OpenImageDialog, program.MakePicture("icon.png", 100, 50), program.Form.iconBtn)
             Dim ini As String = Path.Combine(program.Work, "custom.ini")
             File.WriteAllText(ini, "Areacode=""1""" & vbCrLf & "WideScreen=""0""" & vbCrLf)
             program.Choose(program.Form.OpenConfigDialog, ini, program.Form.SelConfigBtn)
             program.Form.EnableWidescreenCheck.Checked = True
-            Using pkg As ZipArchive = CreatePackage(program)
+            Using pkg As ZipArchive = CreatePackage(program, "Error|Games MUST be in cue/bin format only! ISOs won't work.")
                 Dim sfo As String = Text(pkg, "sce_sys/param.sfo")
                 Assert.StartsWith(vbNullChar & "PSF", sfo)
-                Assert.Contains(vbNullChar & "Test Game" & vbNullChar, sfo)
+                Assert.Contains(vbNullChar & "Test & Game" & vbNullChar, sfo)
                 Assert.Contains(vbNullChar & "STRN19065" & vbNullChar, sfo)
                 Assert.Contains(vbNullChar & "EP9000-STRN19065_00-STRN190650SATURN" & vbNullChar, sfo)
                 ' 24-bit PNGs: 8 bits a channel, colour type 2 (RGB).
@@ -58,8 +63,8 @@ Public Class CreateTests
                 Assert.Equal(New Drawing.Size(1920, 1080), PictureSize(splash))
                 Assert.Equal(File.ReadAllBytes(ini), Entry(pkg, "GuardianForce_PS4.ini"))
                 Assert.Equal(File.ReadAllBytes(cue), Entry(pkg, "GuardianForce.cue"))
-                Assert.Equal(File.ReadAllBytes(Path.Combine(program.Work, "Test Game (USA) (Disc 1).bin")), Entry(pkg, "Test Game (USA) (Disc 1).bin"))
-                Assert.True(pkg.GetEntry("Test Game (USA) (Disc 1).bin").CompressedLength < 2352)
+                Assert.Equal(File.ReadAllBytes(Path.Combine(program.Work, "Test & Game (USA) (Disc 1).bin")), Entry(pkg, "Test & Game (USA) (Disc 1).bin"))
+                Assert.True(pkg.GetEntry("Test & Game (USA) (Disc 1).bin").CompressedLength < 2352)
                 Assert.StartsWith("Game converted using SATURN-FPKG v", Text(pkg, "info.txt"))
                 Assert.Null(pkg.GetEntry("backport.txt"))
                 Assert.Null(pkg.GetEntry("Texture.tex"))
@@ -80,8 +85,11 @@ Public Class CreateTests
             Dim picture As String = program.MakePicture("border.png", 64, 32)
             Dim tex As String = Path.Combine(program.Work, "border2.TEX")
             File.WriteAllBytes(tex, {1, 2, 3})
+            Dim mixedCaseTex As String = Path.Combine(program.Work, "border3.Tex")
+            File.WriteAllBytes(mixedCaseTex, {4, 5, 6})
             program.Choose(program.Form.OpenTexDialog, picture, program.Form.SelBorder1Btn)
             program.Choose(program.Form.OpenTexDialog, tex, program.Form.SelBorder2Btn)
+            program.Choose(program.Form.OpenTexDialog, mixedCaseTex, program.Form.SelBorder3Btn)
             program.Choose(program.Form.OpenTexDialog, picture, program.Form.SelGuide1Btn)
             Using pkg As ZipArchive = CreatePackage(program)
                 Dim ini As String = Text(pkg, "GuardianForce_PS4.ini")
@@ -90,6 +98,7 @@ Public Class CreateTests
                 Next
                 Assert.Equal(New Drawing.Size(64, 32), PictureSize(Entry(pkg, "Wallpaper/WP_GF_001.tex")))
                 Assert.Equal({1, 2, 3}, Entry(pkg, "Wallpaper/WP_GF_002.tex"))
+                Assert.Equal({4, 5, 6}, Entry(pkg, "Wallpaper/WP_GF_003.tex"))
                 For Each language In {"English", "Chinese", "Japanese", "Korean"}
                     Assert.Equal(New Drawing.Size(64, 32), PictureSize(Entry(pkg, "PlayingGuide/" & language & "/GF_00.tex")))
                 Next
@@ -115,11 +124,11 @@ Public Class CreateTests
                 program.Form.DebugPauseCheck.Checked = True
                 program.Form.DebugExternalEmuCheck.Checked = True
                 program.Form.DebugDontCompressCheck.Checked = True
-                program.Form.DebugRegionComboBox.SelectedIndex = 2
+                program.Form.DebugRegionComboBox.SelectedIndex = 3
                 program.Choose(program.Form.OpenCueDialog, program.MakeDisc("Game.bin", area:="J"), program.Form.SelDiscBtn)
                 Using pkg As ZipArchive = CreatePackage(program, "|Do your changes to the project and press the OK button to continue.")
                     Assert.Equal({Path.GetTempPath() & "SATURN-FPKG"}, File.ReadAllLines(ProgramDriver.Opened))
-                    Assert.Equal("Areacode=""2""", Text(pkg, "GuardianForce_PS4.ini"))
+                    Assert.Equal("Areacode=""4""", Text(pkg, "GuardianForce_PS4.ini"))
                     Assert.Equal("from the emu folder", Text(pkg, "external.txt"))
                     Assert.Equal(2352, pkg.GetEntry("Game.bin").CompressedLength)
                 End Using

@@ -26,7 +26,12 @@ Public Class DiscTests
             File.WriteAllText(Path.Combine(program.Work, "game.iso"), "")
             File.WriteAllText(iso, "FILE ""game.iso"" BINARY" & vbCrLf)
             program.Choose(program.Form.OpenCueDialog, iso, program.Form.SelDiscBtn)
+            Dim upperIso As String = Path.Combine(program.Work, "upper.cue")
+            File.WriteAllText(Path.Combine(program.Work, "GAME2.ISO"), "")
+            File.WriteAllText(upperIso, "FILE ""GAME2.ISO"" BINARY" & vbCrLf)
+            program.Choose(program.Form.OpenCueDialog, upperIso, program.Form.SelDiscBtn)
             Assert.Equal({"Error|Can't find " & vbCrLf & program.Work & "\missing.bin" & vbCrLf & "Make sure all binary files specified in the cue file exists!",
+                          "Error|Games MUST be in cue/bin format only! ISOs won't work.",
                           "Error|Games MUST be in cue/bin format only! ISOs won't work."}, program.Messages)
             Assert.Equal("Only CUE/BIN games are supported!", program.Form.DiscTBox.Text)
 

@@ -38,6 +38,7 @@ Public Class StartTests
         ProgramDriver.ResetSettings(firstRun:=True)
         Using program As New ProgramDriver()
             program.Click(program.Form.KofiBtn)
+            program.WaitUntil(Function() File.Exists(ProgramDriver.Opened) AndAlso File.ReadAllLines(ProgramDriver.Opened).Length = 1, 10)
             program.Click(SATURN_FPKG.My.Forms.FirstRun.PictureBox2)
             program.WaitUntil(Function() File.Exists(ProgramDriver.Opened) AndAlso File.ReadAllLines(ProgramDriver.Opened).Length = 2, 10)
             Assert.Equal({"https://ko-fi.com/example", "https://ko-fi.com/EXAMPLE0000"}, File.ReadAllLines(ProgramDriver.Opened))
