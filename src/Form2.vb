@@ -220,7 +220,7 @@ Public Class Form2
     ''' This is saved on every change. Form2_Load setting Checked from the settings also raises it
     ''' with the stored value.
     ''' </summary>
-    Private Sub HideOptionChecm_CheckedChanged(sender As Object, e As EventArgs) Handles HideOptionsCheck.CheckedChanged
+    Private Sub HideOptionsCheck_CheckedChanged(sender As Object, e As EventArgs) Handles HideOptionsCheck.CheckedChanged
         My.Settings.HideOptions = HideOptionsCheck.Checked
         My.Settings.Save()
     End Sub
