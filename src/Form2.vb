@@ -650,14 +650,14 @@ Public Class Form2
 
             ' gengp4.exe is run with tempSAT and must leave saturn.gp4 in tempDir, the parent
             ' folder. The reads below throw if that file is missing.
-            Dim usemyGPEngine As New Process
-            With usemyGPEngine.StartInfo
+            Dim gengp4Process As New Process
+            With gengp4Process.StartInfo
                 .FileName = "stuff\gengp4.exe"
                 .Arguments = Chr(34) & tempSAT & Chr(34)
                 .WindowStyle = ProcessWindowStyle.Hidden
             End With
-            usemyGPEngine.Start()
-            usemyGPEngine.WaitForExit()
+            gengp4Process.Start()
+            gengp4Process.WaitForExit()
 
             ' These are plain text replacements on the generated project. If gengp4 writes these
             ' attributes differently, both lines leave the file as it is.
@@ -698,28 +698,28 @@ Public Class Form2
 
 
             '_____________PKG______________
-            Dim usemyPkgEngine As New Process
+            Dim pkgProcess As New Process
 
             ' This relative path requires stuff/pkg.exe in the working directory.
-            usemyPkgEngine.StartInfo.FileName = "stuff/pkg.exe"
-            usemyPkgEngine.StartInfo.Arguments = "img_create --oformat pkg --skip_digest --no_progress_bar " & Chr(34) & tempDir & "\saturn.gp4" & Chr(34) & " " & Chr(34) & SelectPKGDir.SelectedPath & Chr(34)
-            usemyPkgEngine.StartInfo.UseShellExecute = False
-            usemyPkgEngine.StartInfo.RedirectStandardOutput = True
-            usemyPkgEngine.StartInfo.CreateNoWindow = True
+            pkgProcess.StartInfo.FileName = "stuff/pkg.exe"
+            pkgProcess.StartInfo.Arguments = "img_create --oformat pkg --skip_digest --no_progress_bar " & Chr(34) & tempDir & "\saturn.gp4" & Chr(34) & " " & Chr(34) & SelectPKGDir.SelectedPath & Chr(34)
+            pkgProcess.StartInfo.UseShellExecute = False
+            pkgProcess.StartInfo.RedirectStandardOutput = True
+            pkgProcess.StartInfo.CreateNoWindow = True
             pleaseWaitLabel.Visible = True
             ' pkg.exe runs on a worker thread so the form stays responsive. Control changes go
             ' through Invoke, and both outcomes re-enable the controls disabled above.
-            Dim thread6 As New System.Threading.Thread(
+            Dim pkgThread As New System.Threading.Thread(
                 Sub()
-                    usemyPkgEngine.Start()
+                    pkgProcess.Start()
 
                     Dim output As String
 
                     ' The output is read before waiting, so a tool that fills the pipe can't block.
-                    Using procReader As StreamReader = usemyPkgEngine.StandardOutput
+                    Using procReader As StreamReader = pkgProcess.StandardOutput
                         output = procReader.ReadToEnd
                     End Using
-                    usemyPkgEngine.WaitForExit()
+                    pkgProcess.WaitForExit()
                     ' Success is recognised only by this text in the standard output of pkg.exe.
                     ' The prefix covers both "warning" and "warnings". Any other output, including
                     ' none, is shown as an error.
@@ -736,7 +736,7 @@ Public Class Form2
                         Invoke(Sub() pleaseWaitLabel.Visible = False)
                     End If
                 End Sub)
-            thread6.Start()
+            pkgThread.Start()
         End If
 
 
