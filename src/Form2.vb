@@ -545,9 +545,9 @@ Public Class Form2
             ' embedded icon.
             If File.Exists(IconTBox.Text) Then
                 Using stream As New FileStream(IconTBox.Text, FileMode.Open, FileAccess.Read)
-                    Dim SplashImage As Image = Image.FromStream(stream)
-                    SplashImage = ConvertTo24bpp(ResizeImage(SplashImage, 512, 512))
-                    SavePng(SplashImage, tempSAT & "\sce_sys\icon0.png")
+                    Dim iconImage As Image = Image.FromStream(stream)
+                    iconImage = ConvertTo24bpp(ResizeImage(iconImage, 512, 512))
+                    SavePng(iconImage, tempSAT & "\sce_sys\icon0.png")
                 End Using
             Else
                 SavePng(My.Resources.icon0, tempSAT & "\sce_sys\icon0.png")
