@@ -240,29 +240,29 @@ Public Class Form2
             ' Only the first FILE ... BINARY entry of the whole cue decides which track's header
             ' is read below. The entry's directory part is dropped, and the name is looked up next
             ' to the .cue.
-            Dim binInCue As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & Path.GetFileName(FindStringBetweenTwoStrings(allText, "FILE """, """ BINARY"))
-            If Not File.Exists(binInCue) Then
-                MessageBox.Show("Can't find " & vbCrLf & binInCue & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim firstBin As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & Path.GetFileName(FindStringBetweenTwoStrings(allText, "FILE """, """ BINARY"))
+            If Not File.Exists(firstBin) Then
+                MessageBox.Show("Can't find " & vbCrLf & firstBin & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
 
                 For Each line In File.ReadLines(OpenCueDialog.FileName)
-                    Dim binInCue2 As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
-                    If binInCue2 <> "" Then
-                        Dim binInCue3 As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binInCue2
+                    Dim binName As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
+                    If binName <> "" Then
+                        Dim binPath As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binName
                         ' An .iso extension is rejected whatever its case.
-                        If Path.GetExtension(binInCue3.ToLower) = ".iso" Then
+                        If Path.GetExtension(binPath.ToLower) = ".iso" Then
                             LocalizedMessageBox("isoDetectedError", "errorTitle", "Games MUST be in cue/bin format only! ISOs won't work.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
                         Else
-                            If Not File.Exists(binInCue3) Then
-                                LocalizedMessageBox("binInCueNotFoundError", "errorTitle", "Can't find " & binInCue3 & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            If Not File.Exists(binPath) Then
+                                LocalizedMessageBox("binInCueNotFoundError", "errorTitle", "Can't find " & binPath & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Exit Sub
                             Else
                                 ' The first 16 bytes of the first track are compared, as hex, with
                                 ' a fixed expected header. A mismatch only warns and selection
                                 ' continues. This runs once per FILE entry and always reads
-                                ' binInCue.
-                                If BytesToHexString(ReadRomData(binInCue, 0, &H10)) <> "00FFFFFFFFFFFFFFFFFFFF0000020001" Then
+                                ' firstBin.
+                                If BytesToHexString(ReadRomData(firstBin, 0, &H10)) <> "00FFFFFFFFFFFFFFFFFFFF0000020001" Then
                                     LocalizedMessageBox("improperBinDetectedError", "errorTitle", "The selected game image is probably not a real .bin file, and there's a high chance that it won't work!" & vbCrLf & "It's recommended that you use another game image/dump!", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 End If
                             End If
@@ -272,7 +272,7 @@ Public Class Form2
 
                 ' One character is read at &H50 of the first track. Any character other than J, T,
                 ' U or E falls back to "4".
-                Dim gameRegion As String = ASCIIBytesToString(ReadRomData(binInCue, &H50, 1))
+                Dim gameRegion As String = ASCIIBytesToString(ReadRomData(firstBin, &H50, 1))
 
                 Select Case gameRegion
                     Case "J"
@@ -291,13 +291,13 @@ Public Class Form2
                 ' Parenthesised groups are removed, then runs of two or more spaces are deleted
                 ' outright rather than collapsed. "Game (USA) (Disc 1)" becomes "Game  " and then
                 ' "Game". A single trailing space stays: "Game (USA)" becomes "Game ".
-                titleTBox.Text = System.Text.RegularExpressions.Regex.Replace(Path.GetFileNameWithoutExtension(binInCue), "\((.*?)\)", "")
+                titleTBox.Text = System.Text.RegularExpressions.Regex.Replace(Path.GetFileNameWithoutExtension(firstBin), "\((.*?)\)", "")
                 titleTBox.Text = System.Text.RegularExpressions.Regex.Replace(titleTBox.Text, " {2,}", "")
                 DiscTBox.Text = OpenCueDialog.FileName
                 DiscTBox.SelectionStart = DiscTBox.Text.Length
 
                 'Fills the npTitle box
-                Dim gameTitle As String = ASCIIBytesToString(ReadRomData(binInCue, &H30, &H10))
+                Dim gameTitle As String = ASCIIBytesToString(ReadRomData(firstBin, &H30, &H10))
 
                 ' The 16 bytes at &H30 of the first track are read as ASCII and checksummed. "D5"
                 ' zero-pads to five digits, so 404 becomes STRN00404. A checksum above 99999 would
@@ -673,19 +673,19 @@ Public Class Form2
             ' The cue is always packaged as GuardianForce.cue whatever its source name. Each bin
             ' keeps its own file name, so the FILE lines inside the cue still resolve inside the
             ' package.
-            Dim tempLine As String = vbCrLf & "    <file targ_path=""GuardianForce.cue"" orig_path=""" & Security.SecurityElement.Escape(DiscTBox.Text) & """ pfs_compression=""" & pfs_compression & """/>"
-            File.WriteAllText(tempDir & "\saturn.gp4", File.ReadAllText(tempDir & "\saturn.gp4").Replace("</files>", tempLine & vbCrLf & "</files>"))
+            Dim cueEntry As String = vbCrLf & "    <file targ_path=""GuardianForce.cue"" orig_path=""" & Security.SecurityElement.Escape(DiscTBox.Text) & """ pfs_compression=""" & pfs_compression & """/>"
+            File.WriteAllText(tempDir & "\saturn.gp4", File.ReadAllText(tempDir & "\saturn.gp4").Replace("</files>", cueEntry & vbCrLf & "</files>"))
             For Each line In File.ReadLines(DiscTBox.Text)
-                Dim binInCue As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
+                Dim binName As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
 
-                If binInCue <> "" Then
+                If binName <> "" Then
 
                     ' Bin paths are resolved beside the chosen cue, the same rule SelDiscBtn_Click
                     ' used when validating them.
-                    Dim binInCue2 As String = Path.GetDirectoryName(DiscTBox.Text) & "\" & binInCue
+                    Dim binPath As String = Path.GetDirectoryName(DiscTBox.Text) & "\" & binName
 
-                    Dim tempLine2 As String = vbCrLf & "    <file targ_path=""" & Security.SecurityElement.Escape(binInCue) & """ orig_path=""" & Security.SecurityElement.Escape(binInCue2) & """ pfs_compression=""" & pfs_compression & """/>"
-                    File.WriteAllText(tempDir & "\saturn.gp4", File.ReadAllText(tempDir & "\saturn.gp4").Replace("</files>", tempLine2 & "</files>"))
+                    Dim binEntry As String = vbCrLf & "    <file targ_path=""" & Security.SecurityElement.Escape(binName) & """ orig_path=""" & Security.SecurityElement.Escape(binPath) & """ pfs_compression=""" & pfs_compression & """/>"
+                    File.WriteAllText(tempDir & "\saturn.gp4", File.ReadAllText(tempDir & "\saturn.gp4").Replace("</files>", binEntry & "</files>"))
                 End If
             Next
 
@@ -814,24 +814,24 @@ Public Class Form2
         If OpenCueDialog.ShowDialog = DialogResult.OK Then
             '"FILE "AEO_v1.001__CD1_of_2_.bin" BINARY"
             Dim allText As String = File.ReadAllText(OpenCueDialog.FileName)
-            Dim binInCue As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & Path.GetFileName(FindStringBetweenTwoStrings(allText, "FILE """, """ BINARY"))
-            If Not File.Exists(binInCue) Then
-                MessageBox.Show("Can't find " & vbCrLf & binInCue & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim firstBin As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & Path.GetFileName(FindStringBetweenTwoStrings(allText, "FILE """, """ BINARY"))
+            If Not File.Exists(firstBin) Then
+                MessageBox.Show("Can't find " & vbCrLf & firstBin & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
 
                 For Each line In File.ReadLines(OpenCueDialog.FileName)
-                    Dim binInCue2 As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
-                    If binInCue2 <> "" Then
-                        Dim binInCue3 As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binInCue2
-                        If Path.GetExtension(binInCue3.ToLower) = ".iso" Then
+                    Dim binName As String = Path.GetFileName(FindStringBetweenTwoStrings(line, "FILE """, """ BINARY"))
+                    If binName <> "" Then
+                        Dim binPath As String = Path.GetDirectoryName(OpenCueDialog.FileName) & "\" & binName
+                        If Path.GetExtension(binPath.ToLower) = ".iso" Then
                             MessageBox.Show("Games MUST be in cue/bin format only! ISOs won't work.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
                         Else
-                            If Not File.Exists(binInCue3) Then
-                                MessageBox.Show("Can't find " & binInCue3 & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            If Not File.Exists(binPath) Then
+                                MessageBox.Show("Can't find " & binPath & vbCrLf & "Make sure all binary files specified in the cue file exists!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Exit Sub
                             Else
-                                If BytesToHexString(ReadRomData(binInCue, 0, &H10)) <> "00FFFFFFFFFFFFFFFFFFFF0000020001" Then
+                                If BytesToHexString(ReadRomData(firstBin, 0, &H10)) <> "00FFFFFFFFFFFFFFFFFFFF0000020001" Then
                                     MessageBox.Show("The selected game image is probably not a real .bin file, and there's a high chance that it won't work!" & vbCrLf & "It's recommended that you use another game image/dump!", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 End If
                             End If
