@@ -228,7 +228,7 @@ Public Class Form2
     Private Sub RandomIDBtn_Click(sender As Object, e As EventArgs) Handles RandomIDBtn.Click
         ' The button is hidden by default. Its result must still pass the nine-character check in
         ' createBtn_Click.
-        npTitleTBox.Text = "ST" + RandomID() + RandomID2()
+        npTitleTBox.Text = "ST" + RandomLetters() + RandomDigits()
     End Sub
 
 

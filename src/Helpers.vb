@@ -39,14 +39,14 @@ Module Helpers
     ''' <summary>
     ''' Two random capital letters.
     ''' </summary>
-    Function RandomID() As String
+    Function RandomLetters() As String
         Return ChrW(AscW("A"c) + random.Next(26)) & ChrW(AscW("A"c) + random.Next(26))
     End Function
 
     ''' <summary>
     ''' Five random digits.
     ''' </summary>
-    Function RandomID2() As String
+    Function RandomDigits() As String
         Return random.Next(100000).ToString("D5")
     End Function
 
