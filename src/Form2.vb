@@ -9,7 +9,7 @@ Public Class Form2
     ''' This is the scratch area for every build. It is emptied on load, on close and before each
     ''' build, so nothing kept there survives.
     ''' </summary>
-    ReadOnly tempDir As String = System.IO.Path.GetTempPath().ToString() & "SATURN-FPKG"
+    ReadOnly tempDir As String = Path.GetTempPath() & "SATURN-FPKG"
     ReadOnly tempSAT As String = tempDir & "\SATURN"
     Public ReadOnly ver As String = My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString
     ''' <summary>
