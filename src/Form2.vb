@@ -440,7 +440,7 @@ Public Class Form2
                     ' The backport archive is extracted straight into tempSAT with -y, so its
                     ' files overwrite the base emulator files. It must run after the base
                     ' extraction.
-                    .Arguments = "x -y emus_backport.7z -o" & Chr(34) & tempSAT & Chr(34)
+                    .Arguments = "x -y emus_backport.7z -o" & ControlChars.Quote & tempSAT & ControlChars.Quote
                     .CreateNoWindow = True
                     .WindowStyle = ProcessWindowStyle.Hidden
                 End With
@@ -653,7 +653,7 @@ Public Class Form2
             Dim gengp4Process As New Process
             With gengp4Process.StartInfo
                 .FileName = "stuff\gengp4.exe"
-                .Arguments = Chr(34) & tempSAT & Chr(34)
+                .Arguments = ControlChars.Quote & tempSAT & ControlChars.Quote
                 .WindowStyle = ProcessWindowStyle.Hidden
             End With
             gengp4Process.Start()
@@ -702,7 +702,7 @@ Public Class Form2
 
             ' This relative path requires stuff/pkg.exe in the working directory.
             pkgProcess.StartInfo.FileName = "stuff/pkg.exe"
-            pkgProcess.StartInfo.Arguments = "img_create --oformat pkg --skip_digest --no_progress_bar " & Chr(34) & tempDir & "\saturn.gp4" & Chr(34) & " " & Chr(34) & SelectPKGDir.SelectedPath & Chr(34)
+            pkgProcess.StartInfo.Arguments = "img_create --oformat pkg --skip_digest --no_progress_bar " & ControlChars.Quote & tempDir & "\saturn.gp4" & ControlChars.Quote & " " & ControlChars.Quote & SelectPKGDir.SelectedPath & ControlChars.Quote
             pkgProcess.StartInfo.UseShellExecute = False
             pkgProcess.StartInfo.RedirectStandardOutput = True
             pkgProcess.StartInfo.CreateNoWindow = True
