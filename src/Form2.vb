@@ -297,13 +297,13 @@ Public Class Form2
                 DiscTBox.SelectionStart = DiscTBox.Text.Length
 
                 'Fills the npTitle box
-                Dim gameTitle As String = ASCIIBytesToString(ReadRomData(firstBin, &H30, &H10))
+                Dim productId As String = ASCIIBytesToString(ReadRomData(firstBin, &H30, &H10))
 
-                ' The 16 bytes at &H30 of the first track are read as ASCII and checksummed. "D5"
-                ' zero-pads to five digits, so 404 becomes STRN00404. A checksum above 99999 would
-                ' give more digits and be rejected by createBtn_Click.
+                ' The 16 bytes at &H30 of the first track, the product number and version, are read
+                ' as ASCII and checksummed. "D5" zero-pads to five digits, so 404 becomes STRN00404.
+                ' The 16-bit checksum never passes 65535, so the ID always has nine characters.
                 Dim checker As New CRC16CCITT(CRC16CCITT.InitialCRCValue.NonZero1)
-                Dim inputBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(gameTitle)
+                Dim inputBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(productId)
                 npTitleTBox.Text = "STRN" & checker.ComputeCheckSum(inputBuffer).ToString("D5")
 
             End If
