@@ -29,11 +29,11 @@ Public Class Form2
 
 
         'Retrieve language file.
-        Dim CountryFiles() As String = Directory.GetFiles("stuff/lng", "*lng")
+        Dim langFiles() As String = Directory.GetFiles("stuff/lng", "*lng")
         ' Paths are relative to the working directory, and GetFiles throws if stuff/lng is
         ' missing. Each file name without its extension becomes a choice beside the built-in
         ' English.
-        For Each langFile As String In CountryFiles
+        For Each langFile As String In langFiles
             LangComboBox.Items.Add(Path.GetFileNameWithoutExtension(langFile))
         Next
         ' With a non-English setting whose file is missing, the combo still shows that name but
