@@ -1,4 +1,3 @@
-Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Text
 Imports LibOrbisPkg.SFO
